@@ -52,6 +52,8 @@ Public Class frmMT0604
 
     Private Sub frmMT0604_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim strInitDB As String = ""
+        ' Mono raises Shown even after Load has closed the form.
+        If IsDisposed Then Exit Sub
         ' The form is painted before the database setup blocks. A non-empty result is an error
         ' message and closes the form.
         Me.Refresh()

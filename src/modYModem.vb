@@ -11,7 +11,7 @@ Public Module modYModem
 
     ' The status line for each result of fncYSend.
     Public gstrErrMsg() As String = {"ハンディーターミナルへの送信が終了しました。", _
-                                     "ハンディーターミナルから応答がありません。 受信の準備を確認して下さい。", _
+                                     "ハンディーターミナルから応答がありません。", _
                                      "送信を中止しました。", _
                                      "ハンディーターミナル側で受信が中止されました。", _
                                      "再送の回数が上限を超えたため 送信を中止しました。", _
@@ -23,6 +23,7 @@ Public Module modYModem
     Private Const STX As Byte = &H2
     Private Const EOT As Byte = &H4
     Private Const ACK As Byte = &H6
+    Private Const NAK As Byte = &H15
     Private Const CAN As Byte = &H18
     Private Const CRC As Byte = &H43    ' "C": the terminal asks for a header or for CRC-checked blocks
     Private Const C_TIMEOUT As Integer = 10000
@@ -101,7 +102,6 @@ Public Module modYModem
 
         gblnFlgCancel = False
         Try
-            gobjSerialPort.DiscardInBuffer()
             frmSending.lblEvent.Text = "ハンディーターミナルの受信を待っています・・・"
             shtRet = fncExchange(Nothing, CRC)
             If shtRet = 1 Then Return 1
@@ -159,8 +159,9 @@ Public Module modYModem
     End Function
 
     ''' <summary>
-    ''' Sends bytSend (Nothing sends nothing) until the terminal answers bytAnswer, and returns 0,
-    ''' or 1 no answer, 2 cancelled, 3 cancelled by the terminal, 4 too many retries.
+    ''' Sends bytSend (Nothing sends nothing), again after each NAK, until the terminal answers
+    ''' bytAnswer; other bytes are passed over. Returns 0, or 1 no answer, 2 cancelled, 3 cancelled
+    ''' by the terminal, 4 too many retries.
     ''' </summary>
     Private Function fncExchange(ByVal bytSend() As Byte, ByVal bytAnswer As Byte) As Short
         Dim intRetry As Integer
@@ -168,17 +169,21 @@ Public Module modYModem
 
         For intRetry = 1 To C_RETRY
             If bytSend IsNot Nothing Then gobjSerialPort.Write(bytSend, 0, bytSend.Length)
-            intByte = fncGetByte()
-            Select Case intByte
-                Case bytAnswer
-                    Return 0
-                Case -1
-                    Return 1
-                Case -2
-                    Return 2
-                Case CAN
-                    If fncGetByte() = CAN Then Return 3
-            End Select
+            Do
+                intByte = fncGetByte()
+                Select Case intByte
+                    Case bytAnswer
+                        Return 0
+                    Case -1
+                        Return 1
+                    Case -2
+                        Return 2
+                    Case CAN
+                        If fncGetByte() = CAN Then Return 3
+                    Case NAK
+                        Exit Do
+                End Select
+            Loop
         Next
         Return 4
     End Function
