@@ -82,12 +82,8 @@ Public Class PluTests
                                   Dialogs(Sub() Key(frm, Keys.F7)))
 
                      gintMaxSendCount = 100000
-                     Dim f3 As New Timer With {.Interval = 1}
-                     AddHandler f3.Tick, Sub()
-                                             f3.Stop()
-                                             Key(frm, Keys.F3)
-                                         End Sub
-                     f3.Start()
+                     ' F3 waits in the queue until the build lets the window handle it.
+                     frm.BeginInvoke(Sub() Key(frm, Keys.F3))
                      Assert.Equal({"ＰＬＵファイルの作成を中止しました。"}, Dialogs(Sub() Key(frm, Keys.F7)))
                      Assert.Equal("", frm.lblStatus.Text)
                  End Sub)
