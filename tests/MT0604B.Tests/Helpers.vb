@@ -14,6 +14,13 @@ Friend Module Helpers
     Friend ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
+    Sub New()
+        ' The shipped settings, whatever an earlier run left behind.
+        For Each f In Directory.GetFiles(Bin & "/../../../../../src/INI")
+            File.Copy(f, Ini & Path.GetFileName(f), True)
+        Next
+    End Sub
+
     Friend Sub SetArgs(ParamArray args() As String)
         GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Flags) _
             .SetValue(Global.MT0604B.My.MyProject.Application, New ReadOnlyCollection(Of String)(args))
@@ -30,7 +37,8 @@ Friend Module Helpers
 
     ''' <summary>Runs act on the started main window, and closes the window after it.</summary>
     Friend Sub InWindow(act As Action(Of frmMT0604), ParamArray args() As String)
-        Dim frm = Start(args)
+        Dim frm As frmMT0604 = Nothing
+        Assert.Empty(Dialogs(Sub() frm = Start(args)))
         Try
             act(frm)
         Finally
