@@ -26,6 +26,7 @@ Partial Class frmSending
         Me.ControlBox = False
         Me.Controls.Add(Me.lblEvent)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
         Me.Name = "frmSending"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

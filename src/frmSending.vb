@@ -1,12 +1,28 @@
 ''' <summary>
-''' Shown while the files are sent; lblEvent tells the file and its progress. It does not take the
-''' focus, so F1 and F3 still reach the main window.
+''' Shown while the files are sent; lblEvent tells the file and its progress. It takes the keys
+''' while it is shown, so F1 and F3 pressed here act as on the main window.
 ''' </summary>
 Public Class frmSending
 
-    Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
-        Get
-            Return True
-        End Get
-    End Property
+    Private Sub frmSending_KeyDown(ByVal sender As Object, _
+                                   ByVal e As System.Windows.Forms.KeyEventArgs) _
+                               Handles MyBase.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F1
+                frmMT0604.btn01.PerformClick()
+            Case Keys.F3
+                frmMT0604.btn03.PerformClick()
+        End Select
+    End Sub
+
+    Private Sub frmSending_FormClosed(ByVal sender As Object, _
+                                      ByVal e As System.Windows.Forms.FormClosedEventArgs) _
+                                  Handles Me.FormClosed
+        ' When F1 has closed the main window during the send, Mono has sent the end of the program
+        ' to that window and lost it; it is asked for again, of the thread, once the send is over.
+        If Not Application.OpenForms.OfType(Of frmMT0604).Any() Then
+            My.Application.ApplicationContext.MainForm = Nothing
+            Application.ExitThread()
+        End If
+    End Sub
 End Class

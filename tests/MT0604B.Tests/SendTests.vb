@@ -71,7 +71,7 @@ Public Class SendTests
                              Dim f3 As New Timer With {.Interval = 500}
                              AddHandler f3.Tick, Sub()
                                                      f3.Stop()
-                                                     Key(frm, Keys.F3)
+                                                     Key(Global.MT0604B.My.MyProject.Forms.frmSending, Keys.F3)
                                                  End Sub
                              f3.Start()
                              Assert.Equal(2S, fncYSend(files))
