@@ -51,7 +51,7 @@ Public Module modCommon
         gobjCommDB = New clsCommDB
 
         If My.Computer.FileSystem.FileExists(gobjCommDB.mstrIniFile) = False Then
-            MessageBox.Show("設定ファイル " & Path.GetFileName(gobjCommDB.mstrIniFile) & "がありません", _
+            MessageBox.Show("設定ファイル Common.xmlがありません", _
                             "確認", _
                              MessageBoxButtons.OK, _
                              MessageBoxIcon.Warning)
@@ -74,7 +74,7 @@ Public Module modCommon
                 gobjCommDB.mcnnMate = New OracleConnection(.XmlConnectString)
             End With
         Catch ex As Exception
-            MessageBox.Show("設定ファイル " & Path.GetFileName(gobjCommDB.mstrIniFile) & "の内容が不正です。", _
+            MessageBox.Show("設定ファイル Common.xmlの内容が不正です。", _
                             "確認", _
                              MessageBoxButtons.OK, _
                              MessageBoxIcon.Warning)
