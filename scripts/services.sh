@@ -11,7 +11,12 @@ mysql -e "CREATE DATABASE IF NOT EXISTS MT0604B CHARACTER SET utf8mb4;
 mysql MT0604B < "$root/src/DB/schema.sql" || exit 1
 if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:99
-    [ -e /tmp/.X11-unix/X99 ] || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
+    # A lock and socket left by an Xvfb that has ended (a restored machine) would stop a new one.
+    if ! kill -0 "$(cat /tmp/.X99-lock 2>/dev/null)" 2>/dev/null; then
+        rm -f /tmp/.X99-lock /tmp/.X11-unix/X99
+        Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+        for _ in $(seq 50); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.1; done
+    fi
 fi
 locale -a | grep -qi '^ja_JP.sjis$' || localedef -c -f SHIFT_JIS -i ja_JP ja_JP.SJIS 2>/dev/null
 # Shift_JIS text as on Japanese Windows; system messages stay ASCII, since Mono 6.8 cannot convert
