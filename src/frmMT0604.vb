@@ -402,6 +402,7 @@ L0:
         Me.lblStatus.Text = ""
 L1:
         Me.Cursor = Cursors.Default
+        subEndIfClosed()
     End Sub
 
     Private Function fncMake1Line(ByVal intRow As Integer) As String
@@ -540,6 +541,7 @@ L1:
             fncPortClose()
             Me.btn07.Enabled = True
             Me.btn11.Enabled = True
+            subEndIfClosed()
         Else
             MsgBox(strErrMsg)
             Exit Sub
@@ -574,6 +576,17 @@ L1:
         Loop While intRetButton = vbYes
 
         fncPortClose()
+    End Sub
+
+    ''' <summary>
+    ''' When F1 has closed this window during a PLU build or a send, Mono has sent the end of the
+    ''' program inside their DoEvents loop and lost it; it is asked for again, of the thread, once
+    ''' the build or the send is over.
+    ''' </summary>
+    Private Sub subEndIfClosed()
+        If Not IsDisposed Then Exit Sub
+        My.Application.ApplicationContext.MainForm = Nothing
+        Application.ExitThread()
     End Sub
 
     Private Sub txtReportTo_KeyDown(ByVal sender As Object, _

@@ -14,15 +14,4 @@ Public Class frmSending
                 frmMT0604.btn03.PerformClick()
         End Select
     End Sub
-
-    Private Sub frmSending_FormClosed(ByVal sender As Object, _
-                                      ByVal e As System.Windows.Forms.FormClosedEventArgs) _
-                                  Handles Me.FormClosed
-        ' When F1 has closed the main window during the send, Mono has sent the end of the program
-        ' to that window and lost it; it is asked for again, of the thread, once the send is over.
-        If Not Application.OpenForms.OfType(Of frmMT0604).Any() Then
-            My.Application.ApplicationContext.MainForm = Nothing
-            Application.ExitThread()
-        End If
-    End Sub
 End Class

@@ -36,7 +36,8 @@ Public Module modYModem
     ''' </summary>
     Public Function fncPortOpen(ByVal strPort As String, ByVal intBaudRate As Integer) As String
         Try
-            gobjSerialPort = New SerialPort(strPort, intBaudRate, Parity.None, 8, StopBits.One)
+            ' The rate goes through its setter, which refuses 0 under Mono as the constructor does on .NET.
+            gobjSerialPort = New SerialPort(strPort) With {.BaudRate = intBaudRate, .Parity = Parity.None, .DataBits = 8, .StopBits = StopBits.One}
             gobjSerialPort.Open()
         Catch ex As Exception
             gobjSerialPort = Nothing

@@ -96,20 +96,25 @@ Public Class SendTests
 
     <Fact>
     Public Sub F11RefusesWithoutFilesPortOrRate()
-        InWindow(Sub(frm)
-                     File.Delete(Handy & "Uri.PLU")
-                     Assert.Equal({"ＰＬＵファイルがありません。作成して下さい。"}, Dialogs(Sub() Key(frm, Keys.F11)))
-                     File.WriteAllText(Handy & "Uri.PLU", "x")
-                     File.Delete(Handy & "Title.dat")
-                     frm.chkTitle.Checked = True
-                     Assert.Equal({"レシート用タイトルファイルがありません。"}, Dialogs(Sub() Key(frm, Keys.F11)))
-                     frm.chkTitle.Checked = False
-                     frm.lblPortNum.Text = "COM5"
-                     Assert.StartsWith("通信ポート COM5 (115200) を開けません。", Dialogs(Sub() Key(frm, Keys.F11)).Single())
-                     frm.lblBaudRate.Text = "abc"
-                     Assert.StartsWith("通信ポート COM5 (0) を開けません。", Dialogs(Sub() Key(frm, Keys.F11)).Single())
-                     Assert.Null(gobjSerialPort)
-                     Assert.True(frm.btn11.Enabled And frm.btn07.Enabled)
-                 End Sub)
+        ' COM5 opens; COM6 does not exist.
+        WithLine("socat PTY,link=COM5,raw,echo=0,wait-slave SYSTEM:'cat > /dev/null'", "COM5",
+            Sub()
+                InWindow(Sub(frm)
+                             File.Delete(Handy & "Uri.PLU")
+                             Assert.Equal({"ＰＬＵファイルがありません。作成して下さい。"}, Dialogs(Sub() Key(frm, Keys.F11)))
+                             File.WriteAllText(Handy & "Uri.PLU", "x")
+                             File.Delete(Handy & "Title.dat")
+                             frm.chkTitle.Checked = True
+                             Assert.Equal({"レシート用タイトルファイルがありません。"}, Dialogs(Sub() Key(frm, Keys.F11)))
+                             frm.chkTitle.Checked = False
+                             frm.lblPortNum.Text = "COM6"
+                             Assert.StartsWith("通信ポート COM6 (115200) を開けません。", Dialogs(Sub() Key(frm, Keys.F11)).Single())
+                             frm.lblPortNum.Text = "COM5"
+                             frm.lblBaudRate.Text = "abc"
+                             Assert.StartsWith("通信ポート COM5 (0) を開けません。", Dialogs(Sub() Key(frm, Keys.F11)).Single())
+                             Assert.Null(gobjSerialPort)
+                             Assert.True(frm.btn11.Enabled And frm.btn07.Enabled)
+                         End Sub)
+            End Sub)
     End Sub
 End Class
