@@ -256,7 +256,7 @@ Public Class frmMT0604
         Dim lngRecCount As Integer
         Dim intAllCount As Integer
         Dim objDr As DataRow
-        Dim strUPDFile As String
+        Dim strUPDFile As String = ""
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -395,6 +395,10 @@ Public Class frmMT0604
         GoTo L1
 
 L0:
+        ' A stopped build leaves no partial Uri.PLU for the send or the terminal to take.
+        If strUPDFile <> "" AndAlso My.Computer.FileSystem.FileExists(strUPDFile) Then
+            My.Computer.FileSystem.DeleteFile(strUPDFile)
+        End If
         MessageBox.Show(strErrMsg, _
                             "確認", _
                             MessageBoxButtons.OK, _

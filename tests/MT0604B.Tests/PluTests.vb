@@ -74,7 +74,7 @@ Public Class PluTests
     End Sub
 
     <Fact>
-    Public Sub F7StopsOverTheLimitAndOnF3()
+    Public Sub F7StopsOverTheLimitOnF3AndOnCancel_LeavesNoPartialFile()
         InWindow(Sub(frm)
                      Sql("DELETE FROM SYOHN", Row(1, 1, "A", 1, 1, 1, 1, 1, 0, 1, 1, 1), Row(1, 2, "B", 1, 1, 1, 1, 1, 0, 1, 1, 1))
                      gintMaxSendCount = 1
@@ -86,6 +86,11 @@ Public Class PluTests
                      frm.BeginInvoke(Sub() Key(frm, Keys.F3))
                      Assert.Equal({"ＰＬＵファイルの作成を中止しました。"}, Dialogs(Sub() Key(frm, Keys.F7)))
                      Assert.Equal("", frm.lblStatus.Text)
+                     Assert.False(File.Exists(Handy & "Uri.PLU"))
+
+                     Sql(Row(1, 3, "Over", 1, 1, 1, 1, 1, 0, 123456789, 1, 1))
+                     Assert.Equal("ＰＬＵファイルの作成を中止しました。", Dialogs(Sub() Key(frm, Keys.F7), Reply(DialogResult.Cancel)).Last())
+                     Assert.False(File.Exists(Handy & "Uri.PLU"))
                  End Sub)
     End Sub
 
