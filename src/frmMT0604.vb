@@ -411,7 +411,7 @@ L1:
 
     Private Function fncMake1Line(ByVal intRow As Integer) As String
         Dim intByte As Integer
-        Dim intTenpo As Integer
+        Dim intTaxRate As Integer
         Dim intURITAX As Integer
         Dim intSIRTAX As Integer
         Dim decKin1 As Decimal
@@ -421,7 +421,7 @@ L1:
         Dim strTanka As String = New String("0"c, 8)
         Dim strWork As String = ""
 
-        intTenpo = 0
+        intTaxRate = 0
         intSIRTAX = 0
         With gobjSYOHN.mDBTable
             intSIRTAX = CInt(.Rows(intRow).Item("SIRTAX"))
@@ -432,7 +432,7 @@ L1:
 
             ' The 2-digit field is 05 unless URITAX is 2, in which case it stays 00.
             If intURITAX <> 2 Then
-                intTenpo = 5
+                intTaxRate = 5
             End If
 
             If intSIRTAX = 1 Then
@@ -450,13 +450,13 @@ L1:
             strWork = strWork & fncKetaStr(.Rows(intRow).Item("NM"), 16)
             strWork = strWork & Format(.Rows(intRow).Item("BUMON"), "0000")
             strWork = strWork & Format(decKin2, strTanka)
-            strWork = strWork & Format(intTenpo, "00")
+            strWork = strWork & Format(intTaxRate, "00")
             strWork = strWork & Format(decKin1, strKin)
         End With
 
         intByte = Encoding.GetEncoding("Shift_JIS").GetByteCount(strWork)
         ' Each record must be exactly 53 Shift_JIS bytes: code 13, name 16, department 4, UKINS 8,
-        ' the 2-digit flag and 10 for the amount. Any field that overflows makes the count differ,
+        ' the 2-digit tax rate and 10 for the amount. Any field that overflows makes the count differ,
         ' and the caller treats the empty string as a row to skip or abort on.
         If intByte <> 53 Then
             strWork = ""
