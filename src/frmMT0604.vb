@@ -253,7 +253,7 @@ Public Class frmMT0604
         Dim intMax As Integer
         Dim intErrCnt As Integer = 0
         Dim intReadCnt As Integer
-        Dim lngRecCount As Integer
+        Dim intRecCount As Integer
         Dim intAllCount As Integer
         Dim objDr As DataRow
         Dim strUPDFile As String = ""
@@ -267,9 +267,9 @@ Public Class frmMT0604
         Me.Refresh()
 
         ' The filtered count is checked against the limit before any rows are loaded.
-        lngRecCount = fncGetCount()
-        If gintMaxSendCount < lngRecCount Then
-            lbl抽出件数.Text = lngRecCount.ToString("#,##0")
+        intRecCount = fncGetCount()
+        If gintMaxSendCount < intRecCount Then
+            lbl抽出件数.Text = intRecCount.ToString("#,##0")
             lbl抽出件数.Refresh()
             strErrMsg = "抽出件数が " & gintMaxSendCount.ToString("#,##0") & "件を超えています。" & vbCrLf & _
                         "条件を再設定して下さい。 処理を中止します。"
