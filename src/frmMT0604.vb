@@ -336,8 +336,8 @@ Public Class frmMT0604
                     strErrMsg = "ＰＬＵファイルの作成を中止しました。"
                     GoTo L0
                 End If
-                strFile = fncMake1Line(i)
-                If strFile = "" Then
+                strRec = fncMake1Line(i)
+                If strRec = "" Then
                     strErrMsg = "不正なデータ桁数があります。 JAN = " & gobjSYOHN.mDBTable.Rows(i).Item("CD") & vbCrLf & _
                                 "データの内容をご確認下さい。 " & vbCrLf & vbCrLf & _
                                 "「ＯＫ」で この商品コードを除いて処理を継続します。" & vbCrLf & _
@@ -352,8 +352,8 @@ Public Class frmMT0604
                     End If
                 End If
 
-                If strFile <> "" Then
-                    sw.WriteLine(strFile)
+                If strRec <> "" Then
+                    sw.WriteLine(strRec)
                 End If
                 ' gblnFlgCancel can only change while DoEvents runs, so F1 or F3 takes effect
                 ' within at most 100 rows.
