@@ -630,7 +630,7 @@ L1:
             drTarget = mcmdMate.ExecuteReader()
             With drTarget
                 If .Read Then
-                    intCount = .Item(0).ToString
+                    intCount = .Item(0)
                 End If
             End With
             drTarget.Close()
@@ -663,7 +663,7 @@ L1:
             drTarget = mcmdMate.ExecuteReader()
             With drTarget
                 If .Read Then
-                    intCount = .Item(0).ToString
+                    intCount = .Item(0)
                 End If
             End With
             drTarget.Close()
